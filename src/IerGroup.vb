@@ -9,7 +9,7 @@ Public Interface IerGroup
     ''' <summary>
     ''' An omitted index is passed as 0. Items come back typed as IerMember.
     ''' </summary>
-    <DispId(4)> Default ReadOnly Property Item(<[In](), DefaultParameterValue(0)> ByVal Index As Integer) As IerMember
+    <DispId(4)> Default ReadOnly Property Item(<[In](), [Optional](), DefaultParameterValue(0)> ByVal Index As Integer) As IerMember
     <DispId(8)> Function CreateRect(ByVal X1 As Double, ByVal Y1 As Double, ByVal Z1 As Double, ByVal X2 As Double, ByVal Y2 As Double, ByVal Z2 As Double) As IerContour
     ''' <summary>
     ''' Same defaults as the selection's MoveToTarget: the group's minimum corner goes to the origin
