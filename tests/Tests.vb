@@ -39,9 +39,10 @@ Public Class Tests
 
     <Fact>
     Sub UnSelect_members_and_delete_members()
+        Assert.False(Sel.SelectAll())
         Dim kept = Layer.CreateGroup()
         Dim gone = Layer.CreateRectangle()
-        Sel.SelectAll()
+        Assert.True(Sel.SelectAll())
         Assert.Equal(EErrorCode.ecNoError, kept.UnSelect())
         Assert.Equal(EErrorCode.ecNoSelection, kept.UnSelect())
         Assert.Same(gone, Sel.Members(0))
