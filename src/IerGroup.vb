@@ -5,6 +5,7 @@ Imports System.Runtime.InteropServices
 <ComImport(), Guid("02FDAD60-70D6-11D6-A127-44455354616F")> _
 Public Interface IerGroup
     Inherits IerMember
+    <DispId(2)> Shadows ReadOnly Property MemberHandle As Integer
 
     ''' <summary>
     ''' An omitted index is passed as 0. Items come back typed as IerMember.

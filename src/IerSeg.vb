@@ -16,6 +16,7 @@ End Interface
 <ComImport(), Guid("92520325-73ED-11D6-A127-B6DA122FFC0B")> _
 Public Interface IerLineSeg
     Inherits IerSeg
+    <DispId(1)> Shadows ReadOnly Property SegID As ESegID
     <DispId(2)> Property StartX As Double
     <DispId(3)> Property StartY As Double
     <DispId(4)> Property StartZ As Double
@@ -24,6 +25,7 @@ End Interface
 <ComImport(), Guid("9252032B-73ED-11D6-A127-B6DA122FFC0B")> _
 Public Interface IerRBezSeg
     Inherits IerSeg
+    <DispId(1)> Shadows ReadOnly Property SegID As ESegID
     <DispId(2)> Property StartX As Double
     <DispId(3)> Property StartY As Double
     <DispId(4)> Property StartZ As Double

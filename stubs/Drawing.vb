@@ -40,7 +40,7 @@ End Class
 Public Class Group
     Implements IerGroup, IerSelection, IerMembers
 
-    Public Property MemberHandle As Integer Implements IerMember.MemberHandle
+    Public Property MemberHandle As Integer Implements IerMember.MemberHandle, IerGroup.MemberHandle
     Public Layer As Layer
     Public Items As New List(Of IerMember)
 
@@ -173,7 +173,7 @@ End Class
 Public Class Segment
     Implements IerLineSeg, IerRBezSeg
 
-    Public Property SegID As ESegID Implements IerSeg.SegID
+    Public Property SegID As ESegID Implements IerSeg.SegID, IerLineSeg.SegID, IerRBezSeg.SegID
     Public Property StartX As Double Implements IerLineSeg.StartX, IerRBezSeg.StartX
     Public Property StartY As Double Implements IerLineSeg.StartY, IerRBezSeg.StartY
     Public Property StartZ As Double Implements IerLineSeg.StartZ, IerRBezSeg.StartZ
