@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 '*******************************************************************************************************************
 ''' <summary>
 ''' Which point of a box lands on the target: its minimum corner, its centre or its maximum corner.
